@@ -4,7 +4,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Keys of problems already placed on this sheet, used to reject repeats.
     ''' </summary>
-    Public SuanShi As ArrayList
+    Public SuanShi As New ArrayList
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' Codes of the chosen operations: 0 addition, 1 subtraction, 2 multiplication, 3 division.

@@ -27,8 +27,7 @@ Partial Public Class Form1
             Case RadioButton7.Checked
                 S = 20
         End Select
-        ' Both buffers restart from the title. When title is Nothing they are not cleared here,
-        ' and the new sheet is appended to whatever they already hold.
+        ' Both buffers restart from the title, which is empty until one is set.
         If title IsNot Nothing Then
             titext = title & vbCrLf
         End If

@@ -63,7 +63,7 @@ Partial Public Class Form1
     ''' This holds the sheet text that Button5 restores. Button4 and Button3 reset it to empty.
     ''' </summary>
     Public titext As String
-    Public title As String
+    Public title As String = ""
     ''' <summary>
     ''' Prints whatever the text box holds at print time, including any hand edits.
     ''' </summary>
