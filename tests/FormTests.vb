@@ -245,7 +245,7 @@ Public Class FormTests
     <Fact>
     Public Sub PrintSendsTheSheetToTheDefaultPrinter()
         ' The printer is the stand-in of stubs/printer.sh: each job arrives as a PDF in ~/PDF.
-        Dim folder = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim since = DateTime.Now.AddSeconds(-1)
         Using f = Shown()
             f.RadioButton2.Checked = True
