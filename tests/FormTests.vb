@@ -37,13 +37,13 @@ Public Class FormTests
     Private Shared Function Checked(daAn As String) As List(Of Match)
         Dim problems = Problem.Matches(Regex.Replace(daAn, "（ *(\d+) *）", "$1")).Cast(Of Match)().ToList()
         For Each m In problems
-            Dim n = Enumerable.Range(1, 7).Select(Function(g) If(m.Groups(g).Success And g <> 2 And g <> 4, CLng(m.Groups(g).Value), 0L)).ToArray()
+            Dim n = Function(g As Integer) CLng(m.Groups(g).Value)
             If m.Groups(7).Success Then
-                Assert.True(n(0) = n(5) * n(2) + n(6) And n(6) < n(2), m.Value)
+                Assert.True(n(1) = n(6) * n(3) + n(7) And n(7) < n(3), m.Value)
             Else
-                Dim v = Operate(n(0), m.Groups(2).Value, n(2), m.Value)
-                If m.Groups(4).Success Then v = Operate(v, m.Groups(4).Value, n(4), m.Value)
-                Assert.True(v = n(5), m.Value)
+                Dim v = Operate(n(1), m.Groups(2).Value, n(3), m.Value)
+                If m.Groups(4).Success Then v = Operate(v, m.Groups(4).Value, n(5), m.Value)
+                Assert.True(v = n(6), m.Value)
             End If
         Next
         Return problems
@@ -161,14 +161,10 @@ Public Class FormTests
                 mode.Item1.Checked = True
                 Dim problems = Sheet(f, f.TabPage3, f.Button7, mode.Item2, 50)
                 Assert.All(problems, Sub(m) Assert.InRange(Biggest(m), 0, mode.Item3))
+                ' 加减进阶 leaves the operand blank on the worksheet; the remainder mode answers with "&".
+                If mode.Item1 Is f.RadioButton203 Then Assert.Contains("（    ）", f.titext)
+                If mode.Item1 Is f.RadioButton206 Then Assert.Contains("&", f.DaAn)
             Next
-            ' 加减进阶 leaves the operand blank on the worksheet; the remainder mode answers with "&".
-            f.RadioButton203.Checked = True
-            f.Button7.PerformClick()
-            Assert.Contains("（    ）", f.titext)
-            f.RadioButton206.Checked = True
-            f.Button7.PerformClick()
-            Assert.Contains("&", f.DaAn)
         End Using
     End Sub
 
