@@ -11,6 +11,9 @@ Partial Public Class Form1
         Dim EX As ArrayList = New ArrayList(7)
         Dim m, h, k As Object
         Dim shuluo, shuluo1, shuluo2 As Object
+        ' Draws for the current problem. Once 10000 draws find no new × or ÷ problem, all of them
+        ' are on the sheet (61 at L = 50), and a repeat is taken so the sheet still fills.
+        Dim CiShu As Integer
 
         ' If no range button is checked, L keeps its value from the previous click; the same holds
         ' for S below.
@@ -152,13 +155,15 @@ Partial Public Class Form1
                     i = i + 1
                 Case 2
                     If L > 20 Then
+                        CiShu = 0
                         Do
                             Randomize()
                             ' Factors start at 3. For L = 50 they run from 3 to 17, and the
                             ' product must still be at most L.
                             m = Int(Rnd() * L * 0.3) + 3
                             h = Int(Rnd() * L * 0.3) + 3
-                        Loop Until SuanShi.Contains(Str(m) & " ×" & Str(h) & " = ") = False And m * h <= L
+                            CiShu = CiShu + 1
+                        Loop Until (SuanShi.Contains(Str(m) & " ×" & Str(h) & " = ") = False Or CiShu > 10000) And m * h <= L
                         If m > 9 Then
                             shuluo = 0
                         Else
@@ -206,11 +211,13 @@ Partial Public Class Form1
                 ' For example, m = 4 and h = 12 gives "48 ÷ 4 = 12".
                 Case 3
                     If L > 20 Then
+                        CiShu = 0
                         Do
                             Randomize()
                             m = Int(Rnd() * L) + 3
                             h = Int(Rnd() * L) + 3
-                        Loop Until SuanShi.Contains(Str(m * h) & " ÷" & Str(m) & " = ") = False And m * h <= L
+                            CiShu = CiShu + 1
+                        Loop Until (SuanShi.Contains(Str(m * h) & " ÷" & Str(m) & " = ") = False Or CiShu > 10000) And m * h <= L
                         ' Padding here follows the dividend m*h, the divisor m and the quotient h,
                         ' not the order in which they were drawn.
                         If m * h > 9 Then

@@ -287,7 +287,7 @@ Partial Public Class Form1
                             Else
                                 h = 0
                             End If
-                            If a + b - d > 9 Then
+                            If (a - b) - d > 9 Then
                                 j = 4
                             Else
                                 j = 5
@@ -318,7 +318,7 @@ Partial Public Class Form1
                             Else
                                 h = 0
                             End If
-                            If a + b + d > 9 Then
+                            If (a - b) - d > 9 Then
                                 j = 4
                             Else
                                 j = 5

@@ -70,11 +70,12 @@ Partial Public Class Form1
     Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim s As String = Me.RichTextBox1.Text
        
-        Dim b As New System.Drawing.Pen(System.Drawing.Color.Blue, 2)
         ' The whole sheet is drawn in one call at 30,30 in 13 pt 宋体. HasMorePages stays False, so
         ' only one page prints, and text below the page bottom is cut off. The black pen is used
         ' only for its brush.
-        e.Graphics.DrawString(s, New Font("宋体", 13), New System.Drawing.Pen(System.Drawing.Color.Black, 1).Brush, 30, 30)
+        Using b As New System.Drawing.Pen(System.Drawing.Color.Blue, 2), f As New Font("宋体", 13), p As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
+            e.Graphics.DrawString(s, f, p.Brush, 30, 30)
+        End Using
 
     End Sub
     '打印功能

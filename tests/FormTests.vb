@@ -130,6 +130,25 @@ Public Class FormTests
             Dim problems = Sheet(f, f.TabPage2, f.Button6, " 50以内计算题 100道", 100)
             Assert.Equal(100, problems.Select(Function(m) m.Value.Split("="c)(0).Replace(" ", "")).Distinct().Count())
             Assert.All(problems, Sub(m) Assert.InRange(Biggest(m), 0, 50))
+            ' Only 61 × (or ÷) problems fit within 50, so a sheet of 100 of one of them repeats some;
+            ' a watchdog ends the press if it never returns.
+            Dim tester = Threading.Thread.CurrentThread
+            f.CheckBox11.Checked = False
+            f.CheckBox12.Checked = False
+            For Each only In {f.CheckBox13, f.CheckBox14}
+                f.CheckBox13.Checked = only Is f.CheckBox13
+                f.CheckBox14.Checked = only Is f.CheckBox14
+                Using watchdog As New Threading.Timer(Sub(x) tester.Abort(), Nothing, 60000, Threading.Timeout.Infinite)
+                    Try
+                        problems = Sheet(f, f.TabPage2, f.Button6, " 50以内计算题 100道", 100)
+                    Catch ex As Threading.ThreadAbortException
+                        Threading.Thread.ResetAbort()
+                        Assert.Fail("the sheet never finished")
+                    End Try
+                End Using
+                Assert.All(problems, Sub(m) Assert.Equal(only.Text, m.Groups(2).Value))
+                Assert.All(problems, Sub(m) Assert.InRange(Biggest(m), 0, 50))
+            Next
         End Using
     End Sub
 
