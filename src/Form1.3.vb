@@ -11,8 +11,8 @@ Partial Public Class Form1
         Dim EX As ArrayList = New ArrayList(7)
         Dim m, h, k As Object
         Dim shuluo, shuluo1, shuluo2 As Object
-        ' Draws for the current problem. Once 10000 draws find no new × or ÷ problem, all of them
-        ' are on the sheet (61 at L = 50), and a repeat is taken so the sheet still fills.
+        ' Draws for the current problem. When 10000 draws find no new × or ÷ problem, those that
+        ' fit are all used (61 at L = 50), and a repeat is taken so the sheet still fills.
         Dim CiShu As Integer
 
         ' If no range button is checked, L keeps its value from the previous click; the same holds

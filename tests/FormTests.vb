@@ -120,7 +120,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub GradeOneSheetAboveRange10HasNoProblemTwice()
+    Public Sub GradeOneSheetAboveRange10HasNoProblemTwiceUntilItsProblemsRunOut()
         Using f = Shown()
             f.RadioButton3.Checked = True
             f.RadioButton6.Checked = True
