@@ -486,7 +486,7 @@ Partial Public Class Form1
                     YuShu2 = 0
                 End If
                 titext = titext & Space(YuShu1) & Str(a) & " ×" & Space(YuShu2) & Str(b) & " = " & Space(5)
-                DaAn = DaAn & Str(a) & " ×" & Str(b) & " = " & Str((a * b)) & Space(4)
+                DaAn = DaAn & Str(a) & " ×" & Str(b) & " = " & Str(a * b) & Space(4)
                 If i Mod 4 = 0 Then
                     titext = titext & vbCrLf & vbCrLf
                     DaAn = DaAn & vbCrLf & vbCrLf
@@ -528,7 +528,7 @@ Partial Public Class Form1
                 titext = titext & Space(YuShu1) & Str(a) & " ÷" & Space(YuShu2) & Str(b) & " = " & Space(5)
                 ' The integer division is exact here, because only divisible pairs are accepted
                 ' above.
-                DaAn = DaAn & Str(a) & " ÷" & Str(b) & " = " & Str((a \ b)) & Space(4)
+                DaAn = DaAn & Str(a) & " ÷" & Str(b) & " = " & Str(a \ b) & Space(4)
                 If i Mod 4 = 0 Then
                     titext = titext & vbCrLf & vbCrLf
                     DaAn = DaAn & vbCrLf & vbCrLf
@@ -553,7 +553,7 @@ Partial Public Class Form1
                 End While
                 SuanShi.Add(Str(a) & " ×" & Str(b) & " = ")
                 titext = titext & Str(a) & " ×" & Str(b) & " = " & Space(5)
-                DaAn = DaAn & Str(a) & " ×" & Str(b) & " = " & Str((a * b)) & Space(4)
+                DaAn = DaAn & Str(a) & " ×" & Str(b) & " = " & Str(a * b) & Space(4)
                 If i Mod 4 = 0 Then
                     titext = titext & vbCrLf & vbCrLf
                     DaAn = DaAn & vbCrLf & vbCrLf

@@ -756,7 +756,7 @@ Partial Public Class Form1
                 titext = titext & Space(f) & Str(a) & " ÷" & Str(b) & Space(1) & "= " & Space(5)
                 ' The answer is the quotient and the remainder joined by "&", and \ is integer
                 ' division. For 47 ÷ 5, the quotient is 9 and the remainder 2.
-                DaAn = DaAn & Space(f) & Str(a) & " ÷" & Str(b) & Space(1) & "=" & Str(a \ b) & "&" & Str(a - Str(a \ b) * b) & Space(1)
+                DaAn = DaAn & Space(f) & Str(a) & " ÷" & Str(b) & Space(1) & "=" & Str(a \ b) & "&" & Str(a - (a \ b) * b) & Space(1)
 
                 If i Mod 5 = 0 Then
                     titext = titext & vbCrLf & vbCrLf

@@ -79,11 +79,11 @@ Partial Public Class Form1
                     If b > 9 Then f = 0 Else f = 1
                     If (a + b) > 9 Then g = 2 Else g = 3
                     If L > 10 Then
-                        titext = titext & Space(Int(d)) & Str(a) & " ＋" & Space(Int(f)) & Str(b) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a) & " ＋" & Space(Int(f)) & Str(b) & " = " & Str(a + b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a) & " ＋" & Space(f) & Str(b) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a) & " ＋" & Space(f) & Str(b) & " = " & Str(a + b) & Space(g)
                     Else
-                        titext = titext & Space(Int(d)) & Str(a) & " ＋" & Space(Int(f)) & Str(b) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a) & " ＋" & Space(Int(f)) & Str(b) & " = " & Str(a + b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a) & " ＋" & Space(f) & Str(b) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a) & " ＋" & Space(f) & Str(b) & " = " & Str(a + b) & Space(g)
                     End If
                     ' Every fifth problem ends a row followed by a blank line, in both sheets
                     ' alike, so answers sit where their problems sit.
@@ -103,11 +103,11 @@ Partial Public Class Form1
                     If b > 9 Then f = 0 Else f = 1
                     If (a - b) > 9 Then g = 2 Else g = 3
                     If L > 10 Then
-                        titext = titext & Space(Int(d)) & Str(a) & " －" & Space(Int(f)) & Str(b) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a) & " －" & Space(Int(f)) & Str(b) & " = " & Str(a - b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a) & " －" & Space(f) & Str(b) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a) & " －" & Space(f) & Str(b) & " = " & Str(a - b) & Space(g)
                     ElseIf L = 10 Then
-                        titext = titext & Space(Int(d)) & Str(a) & " －" & Space(Int(f)) & Str(b) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a) & " －" & Space(Int(f)) & Str(b) & " = " & Str(a - b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a) & " －" & Space(f) & Str(b) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a) & " －" & Space(f) & Str(b) & " = " & Str(a - b) & Space(g)
                     End If
                     If i Mod 5 = 0 Then
                         titext = titext & vbCrLf & vbCrLf
@@ -126,14 +126,14 @@ Partial Public Class Form1
                         If a > 9 Then d = 0 Else d = 1
                         If b > 9 Then f = 0 Else f = 1
                         If (a * b) > 9 Then g = 2 Else g = 3
-                        titext = titext & Space(Int(d)) & Str(a) & " ×" & Space(Int(f)) & Str(b) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a) & " ×" & Space(Int(f)) & Str(b) & " = " & Str(a * b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a) & " ×" & Space(f) & Str(b) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a) & " ×" & Space(f) & Str(b) & " = " & Str(a * b) & Space(g)
                     Else
                         If a > 9 Then d = 0 Else d = 1
                         If b > 9 Then f = 0 Else f = 1
                         If (a * b) > 9 Then g = 2 Else g = 3
-                        titext = titext & Space(Int(d)) & Str(a) & " ×" & Space(Int(f)) & Str(b) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a) & " ×" & Space(Int(f)) & Str(b) & " = " & Str(a * b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a) & " ×" & Space(f) & Str(b) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a) & " ×" & Space(f) & Str(b) & " = " & Str(a * b) & Space(g)
                     End If
                     If i Mod 5 = 0 Then
                         titext = titext & vbCrLf & vbCrLf
@@ -154,8 +154,8 @@ Partial Public Class Form1
                         If a > 9 Then f = 0 Else f = 1
                         If b > 9 Then g = 2 Else g = 3
                         '----上面用于生成随机整数，括号填入生成随机数的范围，加式(减式)用于排除太小的数
-                        titext = titext & Space(Int(d)) & Str(a * b) & " ÷" & Space(Int(f)) & Str(a) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a * b) & " ÷" & Space(Int(f)) & Str(a) & " = " & Str(b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a * b) & " ÷" & Space(f) & Str(a) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a * b) & " ÷" & Space(f) & Str(a) & " = " & Str(b) & Space(g)
                     Else
                         Do
                             Randomize()
@@ -167,8 +167,8 @@ Partial Public Class Form1
                         If a > 9 Then f = 0 Else f = 1
                         If b > 9 Then g = 2 Else g = 3
                         '----上面用于生成随机整数，括号填入生成随机数的范围，加式(减式)用于排除太小的数
-                        titext = titext & Space(Int(d)) & Str(a * b) & " ÷" & Space(Int(f)) & Str(a) & " = " & Space(5)
-                        DaAn = DaAn & Space(Int(d)) & Str(a * b) & " ÷" & Space(Int(f)) & Str(a) & " = " & Str(b) & Space(Int(g))
+                        titext = titext & Space(d) & Str(a * b) & " ÷" & Space(f) & Str(a) & " = " & Space(5)
+                        DaAn = DaAn & Space(d) & Str(a * b) & " ÷" & Space(f) & Str(a) & " = " & Str(b) & Space(g)
                     End If
                     If i Mod 5 = 0 Then
                         titext = titext & vbCrLf & vbCrLf

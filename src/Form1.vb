@@ -68,13 +68,11 @@ Partial Public Class Form1
     ''' Prints whatever the text box holds at print time, including any hand edits.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim s As String = Me.RichTextBox1.Text
-       
         ' The whole sheet is drawn in one call at 30,30 in 13 pt 宋体. HasMorePages stays False, so
         ' only one page prints, and text below the page bottom is cut off. The black pen is used
         ' only for its brush.
-        Using b As New System.Drawing.Pen(System.Drawing.Color.Blue, 2), f As New Font("宋体", 13), p As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
-            e.Graphics.DrawString(s, f, p.Brush, 30, 30)
+        Using f As New Font("宋体", 13), p As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
+            e.Graphics.DrawString(Me.RichTextBox1.Text, f, p.Brush, 30, 30)
         End Using
 
     End Sub
