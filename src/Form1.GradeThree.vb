@@ -4,7 +4,7 @@ Partial Public Class Form1
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         ' These are Object, so the arithmetic and comparisons below are late-bound on the whole
         ' numbers Int returns.
-        Dim a, b, c, d, g, h, YuShu1, YuShu2 As Object
+        Dim a, b, c, d, g, h, KongGe1, KongGe2 As Object
 
         ' S is the number of problems. If none of these options is checked, S keeps the value it
         ' already held.
@@ -476,16 +476,16 @@ Partial Public Class Form1
                 End While
                 SuanShi.Add(Str(a) & " ×" & Str(b) & " = ")
                 If a < 100 Then
-                    YuShu1 = 1
+                    KongGe1 = 1
                 Else
-                    YuShu1 = 0
+                    KongGe1 = 0
                 End If
                 If b < 100 Then
-                    YuShu2 = 1
+                    KongGe2 = 1
                 Else
-                    YuShu2 = 0
+                    KongGe2 = 0
                 End If
-                titext = titext & Space(YuShu1) & Str(a) & " ×" & Space(YuShu2) & Str(b) & " = " & Space(5)
+                titext = titext & Space(KongGe1) & Str(a) & " ×" & Space(KongGe2) & Str(b) & " = " & Space(5)
                 DaAn = DaAn & Str(a) & " ×" & Str(b) & " = " & Str(a * b) & Space(4)
                 If i Mod 4 = 0 Then
                     titext = titext & vbCrLf & vbCrLf
@@ -516,16 +516,16 @@ Partial Public Class Form1
                 ' numbers on the worksheet. For example, " 45" prints as "  45", the same width as
                 ' " 450".
                 If a < 100 Then
-                    YuShu1 = 1
+                    KongGe1 = 1
                 Else
-                    YuShu1 = 0
+                    KongGe1 = 0
                 End If
                 If b < 100 Then
-                    YuShu2 = 1
+                    KongGe2 = 1
                 Else
-                    YuShu2 = 0
+                    KongGe2 = 0
                 End If
-                titext = titext & Space(YuShu1) & Str(a) & " ÷" & Space(YuShu2) & Str(b) & " = " & Space(5)
+                titext = titext & Space(KongGe1) & Str(a) & " ÷" & Space(KongGe2) & Str(b) & " = " & Space(5)
                 ' The integer division is exact here, because only divisible pairs are accepted
                 ' above.
                 DaAn = DaAn & Str(a) & " ÷" & Str(b) & " = " & Str(a \ b) & Space(4)
